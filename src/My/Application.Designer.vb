@@ -1,0 +1,10 @@
+Namespace My
+
+    Partial Friend Class MyApplication
+
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.ExploradorDeDisco.Form1
+        End Sub
+
+    End Class
+End Namespace
