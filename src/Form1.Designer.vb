@@ -31,6 +31,7 @@ Partial Class Form1
         Me.tn = New System.Windows.Forms.TreeView()
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.lvFics = New System.Windows.Forms.ListView()
+        Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader()
         Me.ToolStrip1.SuspendLayout()
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SplitContainer1.Panel1.SuspendLayout()
@@ -104,6 +105,7 @@ Partial Class Form1
         '
         'lvFics
         '
+        Me.lvFics.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1})
         Me.lvFics.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lvFics.LargeImageList = Me.ImageList1
         Me.lvFics.Location = New System.Drawing.Point(0, 0)
@@ -113,6 +115,11 @@ Partial Class Form1
         Me.lvFics.TabIndex = 0
         Me.lvFics.UseCompatibleStateImageBehavior = False
         Me.lvFics.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader1
+        '
+        Me.ColumnHeader1.Text = "Archivo"
+        Me.ColumnHeader1.Width = 440
         '
         'Form1
         '
@@ -140,5 +147,6 @@ Partial Class Form1
     Friend WithEvents tn As System.Windows.Forms.TreeView
     Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
     Friend WithEvents lvFics As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
 
 End Class

@@ -74,6 +74,9 @@ Public Class Form1
         If e.Node.GetNodeCount(True) = 0 Then
             Call SeleccionaNodo(e)
         End If
+        lvFics.Items.Clear()
+        On Error Resume Next
+        Call ContenidoEnListView(e.Node.Tag)
 
     End Sub
 

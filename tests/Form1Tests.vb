@@ -7,6 +7,28 @@ Public Class Form1Tests
         Return f
     End Function
 
+    Private Function CarpetaTemporal() As String
+        Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "explorador" & Guid.NewGuid().ToString("N"))).FullName
+    End Function
+
+    ' Selects the nodes from the drive that holds ruta down to ruta's own, as a user clicks them.
+    Private Function Seleccionar(f As Form1, ruta As String) As TreeNode
+        Dim nodo As TreeNode = f.tn.Nodes(0).Nodes.Cast(Of TreeNode)().Where(Function(n) ruta.StartsWith(n.Tag)).OrderBy(Function(n) n.Tag.Length).Last()
+        Dim actual As String = nodo.Tag
+        f.tn.SelectedNode = nodo
+        For Each parte In ruta.Substring(actual.Length).Split(New Char() {IO.Path.DirectorySeparatorChar}, StringSplitOptions.RemoveEmptyEntries)
+            actual = IO.Path.Combine(actual, parte)
+            nodo = nodo.Nodes.Cast(Of TreeNode)().FirstOrDefault(Function(n) n.Tag = actual)
+            If nodo Is Nothing Then Return Nothing
+            f.tn.SelectedNode = nodo
+        Next
+        Return nodo
+    End Function
+
+    Private Function Listados(f As Form1) As String()
+        Return f.lvFics.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray()
+    End Function
+
     <Fact>
     Public Sub ElProgramaArrancaYSigueAbierto()
         Dim psi As New ProcessStartInfo("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ExploradorDeDisco.exe") & """") With {.UseShellExecute = False, .RedirectStandardError = True}
@@ -25,6 +47,26 @@ Public Class Form1Tests
             Assert.Equal(IO.DriveInfo.GetDrives().Select(Function(d) d.RootDirectory.FullName),
                          f.tn.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SeleccionarUnaCarpetaListaSusArchivos()
+        Dim raiz As String = CarpetaTemporal()
+        Dim a As String = IO.Directory.CreateDirectory(IO.Path.Combine(raiz, "a")).FullName
+        Dim b As String = IO.Directory.CreateDirectory(IO.Path.Combine(raiz, "b")).FullName
+        IO.Directory.CreateDirectory(IO.Path.Combine(a, "sub"))
+        For Each archivo In {"a/1.txt", "a/2.txt", "b/3.txt"}
+            IO.File.WriteAllText(IO.Path.Combine(raiz, archivo), "")
+        Next
+        Using f As Form1 = Abrir()
+            Seleccionar(f, a)
+            Assert.Equal({IO.Path.Combine(a, "1.txt"), IO.Path.Combine(a, "2.txt")}, Listados(f))
+            Seleccionar(f, b)
+            Assert.Equal({IO.Path.Combine(b, "3.txt")}, Listados(f))
+            f.tn.SelectedNode = f.tn.Nodes(0)
+            Assert.Empty(Listados(f))
+        End Using
+        IO.Directory.Delete(raiz, True)
     End Sub
 
 End Class
