@@ -46,16 +46,18 @@ Public Class Form1
             On Error Resume Next
             Dim Dirs As TreeNode
             Dim Carpeta As String
-            For Each Carpeta In IO.Directory.GetDirectories(e.Node.Tag)
+            Dim Carpetas() As String = {}
+            Carpetas = IO.Directory.GetDirectories(e.Node.Tag)
+            For Each Carpeta In Carpetas
                 Dirs = New TreeNode
                 With Dirs
                     .Tag = Carpeta
                     .StateImageIndex = 0
                     .ImageIndex = 3
                     .SelectedImageIndex = 4
-                    ' Text drops everything after the last dot, so "C:\a\b.old" shows as "b",
+                    ' Text is the folder's whole name, so "C:\a\b.old" shows as "b.old",
                     ' while Tag keeps the full path.
-                    .Text = IO.Path.GetFileNameWithoutExtension(Carpeta)
+                    .Text = IO.Path.GetFileName(Carpeta)
                     e.Node.Nodes.Add(Dirs)
                 End With
                 Dirs = Nothing

@@ -69,4 +69,31 @@ Public Class Form1Tests
         IO.Directory.Delete(raiz, True)
     End Sub
 
+    <Fact>
+    Public Sub LasSubcarpetasSeMuestranConSuNombreEntero()
+        Dim raiz As String = CarpetaTemporal()
+        IO.Directory.CreateDirectory(IO.Path.Combine(raiz, "uno"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(raiz, "dos.tres"))
+        Using f As Form1 = Abrir()
+            Dim hijos = Seleccionar(f, raiz).Nodes.Cast(Of TreeNode)().OrderBy(Function(n) n.Text).ToArray()
+            Assert.Equal({"dos.tres", "uno"}, hijos.Select(Function(n) n.Text))
+            Assert.Equal({IO.Path.Combine(raiz, "dos.tres"), IO.Path.Combine(raiz, "uno")}, hijos.Select(Function(n) n.Tag))
+        End Using
+        IO.Directory.Delete(raiz, True)
+    End Sub
+
+    <Fact>
+    Public Sub UnaCarpetaBorradaNoRecibeNodosNiArchivos()
+        Dim raiz As String = CarpetaTemporal()
+        Dim borrada As String = IO.Directory.CreateDirectory(IO.Path.Combine(raiz, "borrada")).FullName
+        Using f As Form1 = Abrir()
+            Dim nodo As TreeNode = Seleccionar(f, raiz).Nodes(0)
+            IO.Directory.Delete(borrada)
+            f.tn.SelectedNode = nodo
+            Assert.Equal(0, nodo.Nodes.Count)
+            Assert.Empty(Listados(f))
+        End Using
+        IO.Directory.Delete(raiz, True)
+    End Sub
+
 End Class
