@@ -2,6 +2,7 @@ Public Class Form1
 
     Sub cargarArbol()
         tn.Nodes.Clear()
+        cmbUnidades.Items.Clear()
         'definimos el padre "RAIZ" en este caso: MI PC
         Dim Raiz As New TreeNode
         Raiz.ImageIndex = 1
@@ -25,6 +26,7 @@ Public Class Form1
                 .ImageIndex = 2
                 .SelectedImageIndex = 2
             End With
+            cmbUnidades.Items.Add(Unidades.RootDirectory.FullName)
             Dirs = Nothing
         Next
 
@@ -68,6 +70,10 @@ Public Class Form1
 
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Call cargarArbol()
+    End Sub
+
+    Private Sub cmbUnidades_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cmbUnidades.SelectedIndexChanged
+        tn.SelectedNode = tn.Nodes(0).Nodes(cmbUnidades.Text)
     End Sub
 
     Private Sub tn_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles tn.AfterSelect

@@ -96,4 +96,15 @@ Public Class Form1Tests
         IO.Directory.Delete(raiz, True)
     End Sub
 
+    <Fact>
+    Public Sub ElegirUnaUnidadEnElComboLaSeleccionaEnElArbol()
+        Using f As Form1 = Abrir()
+            Dim unidades = f.tn.Nodes(0).Nodes.Cast(Of TreeNode)().ToArray()
+            Assert.Equal(unidades.Select(Function(n) n.Text), f.cmbUnidades.Items.Cast(Of String)())
+            f.cmbUnidades.SelectedIndex = 0
+            Assert.Same(unidades(0), f.tn.SelectedNode)
+            Assert.Equal(IO.Directory.GetDirectories(unidades(0).Tag).Length, unidades(0).Nodes.Count)
+        End Using
+    End Sub
+
 End Class
