@@ -18,8 +18,7 @@ Public Class Form1Tests
         f.tn.SelectedNode = nodo
         For Each parte In ruta.Substring(actual.Length).Split(New Char() {IO.Path.DirectorySeparatorChar}, StringSplitOptions.RemoveEmptyEntries)
             actual = IO.Path.Combine(actual, parte)
-            nodo = nodo.Nodes.Cast(Of TreeNode)().FirstOrDefault(Function(n) n.Tag = actual)
-            If nodo Is Nothing Then Return Nothing
+            nodo = nodo.Nodes.Cast(Of TreeNode)().First(Function(n) n.Tag = actual)
             f.tn.SelectedNode = nodo
         Next
         Return nodo
