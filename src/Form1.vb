@@ -17,7 +17,6 @@ Public Class Form1
         Dim Unidades As IO.DriveInfo
         Dim Dirs As TreeNode
         For Each Unidades In IO.DriveInfo.GetDrives
-            Dirs = New TreeNode
             Dirs = Raiz.Nodes.Add(Unidades.RootDirectory.FullName, Unidades.RootDirectory.FullName)
             With Dirs
                 .Tag = Unidades.RootDirectory.FullName
@@ -34,7 +33,7 @@ Public Class Form1
 
     Sub ContenidoEnListView(ByVal ruta As String)
         ' Full paths are appended and the list is never cleared here.
-        Dim Archivos() As String = IO.Directory.GetFiles(ruta.ToString)
+        Dim Archivos() As String = IO.Directory.GetFiles(ruta)
         Dim archivo As String
         For Each archivo In Archivos
             lvFics.Items.Add(archivo)
